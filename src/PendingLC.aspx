@@ -1,5 +1,5 @@
 <%@ Page Title="Untitled Page" Language="VB" MasterPageFile="~/HelpDesk.master" AutoEventWireup="false"
-    Theme="bank_theme1" CodeFile="PendingLC.aspx.vb" Inherits="PendingLC" %>
+    Theme="bank_theme1" CodeBehind="PendingLC.aspx.vb" Inherits="PendingLC" %>
 
 <%@ Register Src="~/UserControls/TradeFinanceGrid.ascx" TagName="TradeFinanceGrid"
     TagPrefix="uc1" %>

@@ -18,7 +18,7 @@ Partial Public Class PendingLC
     '''<summary>
     '''uxTFGLCPendig control.
     '''</summary>
-    Protected WithEvents uxTFGLCPendig As Global.ASP.usercontrols_tradefinancegrid_ascx
+    Protected WithEvents uxTFGLCPendig As Global.UserControls_TradeFinanceGrid
 
     '''<summary>
     '''uxLCPendingView control.
@@ -28,7 +28,7 @@ Partial Public Class PendingLC
     '''<summary>
     '''uxTradeFinanceSGGrid control.
     '''</summary>
-    Protected WithEvents uxTradeFinanceSGGrid As Global.ASP.usercontrols_tradefinancesggrid_ascx
+    Protected WithEvents uxTradeFinanceSGGrid As Global.UserControls_TradeFinanceSGGrid
 
     '''<summary>
     '''uxSGPendingView control.
@@ -38,7 +38,7 @@ Partial Public Class PendingLC
     '''<summary>
     '''uxTradeFinanceBGGrid control.
     '''</summary>
-    Protected WithEvents uxTradeFinanceBGGrid As Global.ASP.usercontrols_tradefinancebggrid_ascx
+    Protected WithEvents uxTradeFinanceBGGrid As Global.UserControls_TradeFinanceBGGrid
 
     '''<summary>
     '''uxBGPendingView control.
