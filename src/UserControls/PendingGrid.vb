@@ -1,5 +1,5 @@
 ' Base of the three grid user controls: keeps the filters in ViewState and lists the
-' pending applications of one product table afresh on every request, postbacks included.
+' pending applications of one product table afresh each time it is shown, postbacks included.
 Public Class PendingGrid
     Inherits UserControl
 
@@ -20,7 +20,7 @@ Public Class PendingGrid
         End Set
     End Property
 
-    Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Protected Sub Page_PreRender(ByVal sender As Object, ByVal e As EventArgs) Handles Me.PreRender
         Try
             Using cn As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("TradeFinance").ConnectionString), _
                   cmd As New NpgsqlCommand("SELECT Id, Applicant, Currency, Amount, Status FROM " & table & " WHERE Status = ANY(@Status)", cn)
