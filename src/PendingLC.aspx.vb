@@ -9,10 +9,10 @@ Partial Public Class PendingLC
             ' never reassign them here.
             If Not Page.IsPostBack Then
                 ' Statuses are passed as one comma-separated string, e.g. "1,2,3".
-                DirectCast(uxTFGLCPendig, UserControls_TradeFinanceGrid).LCStatus = "1,2,3"
-                DirectCast(uxTFGLCPendig, UserControls_TradeFinanceGrid).IsImport = True
-                DirectCast(uxTradeFinanceSGGrid, UserControls_TradeFinanceSGGrid).SGStatus = "1,2,3"
-                DirectCast(uxTradeFinanceBGGrid, UserControls_TradeFinanceBGGrid).BGStatus = "1,2,3"
+                uxTFGLCPendig.LCStatus = "1,2,3"
+                uxTFGLCPendig.IsImport = True
+                uxTradeFinanceSGGrid.SGStatus = "1,2,3"
+                uxTradeFinanceBGGrid.BGStatus = "1,2,3"
                 ' Checking uxLC with its view active keeps the radio and visible grid matching.
                 uxLC.Checked = True
                 uxPendingMultiview.SetActiveView(uxLCPendingView)
