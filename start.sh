@@ -11,7 +11,7 @@ sql() { runuser -u postgres -- psql -qtAc "$1"; }
 [ "$(sql "SELECT 1 FROM pg_roles WHERE rolname = 'tradefinance'")" ] || sql "CREATE ROLE tradefinance LOGIN PASSWORD 'tradefinance'"
 [ "$(sql "SELECT 1 FROM pg_database WHERE datname = 'tradefinance'")" ] || sql "CREATE DATABASE tradefinance OWNER tradefinance"
 PGPASSWORD=tradefinance PGOPTIONS='-c client_min_messages=warning' psql -qh localhost -U tradefinance -f src/App_Data/TradeFinance.sql
-for p in "$run"/*.pid; do [ -f "$p" ] && kill "$(cat "$p")" 2>/dev/null; rm -f "$p"; done; sleep 1
+for p in "$run"/*.pid; do [ -f "$p" ] && { kill "$(cat "$p")" 2>/dev/null || true; }; rm -f "$p"; done; sleep 1
 PATH=$root/stubs:$PATH MONO_IOMAP=all setsid fastcgi-mono-server4 /applications=/:"$root/src" \
   /socket=tcp:127.0.0.1:$((port + 1)) </dev/null >"$run/mono.log" 2>&1 &
 echo $! >"$run/mono.pid"
